@@ -31,7 +31,7 @@ Public Class Nation
     Public AnimalName As String = "Duck"
     Public AnthemLoc As Uri = New Uri("http://lcweb2.loc.gov/natlib/ihas/service/ssbanner/100000222/100000222.mp3")
     Public CurrencyName As String = "Qetuo"
-    Public FlagLoc As Uri = New Uri("http://www.indianchild.com/images/indian_flag.gif")
+    Public FlagLoc As Uri = New Uri(My.Settings.DefaultFlag)
     Public FoundedDate As Date = Today
     Public Founder As String = "Lamer T. Hanyou"
     Public Password As String = "password"

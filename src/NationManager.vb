@@ -20,7 +20,7 @@ Public Class NationManager
         Dim xmlfile As New XmlTextWriter(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "tmp.xml", Encoding.UTF8)
         doc.WriteTo(xmlfile)
         xmlfile.Close()
-        Dim ftp As New FTPclient("ftp://storage.example", "FTP_USER", "FTP_PASSWORD")
+        Dim ftp As New FTPclient(My.Settings.FtpServer, "FTP_USER", "FTP_PASSWORD")
         ftp.FtpDelete("Nations/" & SignIn.NationName.Text & ".xml")
         ftp.Upload(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "tmp.xml", "Nations/" & SignIn.NationName.Text & ".xml")
     End Sub
@@ -143,13 +143,14 @@ Public Class NationManager
         Dim xmlfile As New XmlTextWriter(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "tmp.xml", Encoding.UTF8)
         doc.WriteTo(xmlfile)
         xmlfile.Close()
-        Dim ftp As New FTPclient("ftp://storage.example", "FTP_USER", "FTP_PASSWORD")
-        ftp.FtpDelete("Nations/" & SignIn.NationName.Text & ".xml")
-        ftp.Upload(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "tmp.xml", "Nations/" & SignIn.NationName.Text & ".xml")
+        Dim ftp As New FTPclient(My.Settings.FtpServer, "FTP_USER", "FTP_PASSWORD")
+        ftp.FtpDelete("Nations/" & e.Argument & ".xml")
+        ftp.Upload(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "tmp.xml", "Nations/" & e.Argument & ".xml")
     End Sub
 
     Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer.Tick
-        BackgroundWorker.RunWorkerAsync()
+        ' The worker's thread has its own SignIn default instance, so the name is handed over from here.
+        BackgroundWorker.RunWorkerAsync(SignIn.NationName.Text)
     End Sub
 
     Private Sub OfferRewardPopulation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OfferRewardPopulation.Click
