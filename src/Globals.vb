@@ -63,8 +63,8 @@ Public Class Nation
     Property Debt() As Double
         Set(ByVal value As Double)
             p_Debt = value
-            ' Only an exact 0 clears the loans total.
-            If p_Debt = 0 Then LoansOutTotal = 0 'reset loans out
+            ' A debt at or below 0 clears the loans total.
+            If p_Debt <= 0 Then LoansOutTotal = 0 'reset loans out
         End Set
         Get
             Return p_Debt
@@ -221,9 +221,9 @@ Public Class Nation
         Dim newCitizens As Integer = r.NextDouble * System.Math.Pow(RewardForCitizens, 2)
 
         ' This caps new citizens at what Funds can pay. For example, funds of 200 at a reward of
-        ' 10 allow 20 citizens, costing 200. If Funds and RewardForCitizens are both 0, 0/0 is NaN
-        ' and the Integer conversion throws.
-        newCitizens = System.Math.Min(Funds / RewardForCitizens, newCitizens)
+        ' 10 allow 20 citizens, costing 200. With a reward of 0 no citizen comes, and there is no
+        ' share to take (0/0 would be NaN).
+        If RewardForCitizens <> 0 Then newCitizens = System.Math.Min(Funds / RewardForCitizens, newCitizens)
         Population += newCitizens
         Population = System.Math.Round(Population, 0)
         Funds -= RewardForCitizens * newCitizens
