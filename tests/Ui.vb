@@ -2,6 +2,9 @@ Imports System.Reflection
 Imports System.Threading
 Imports Utilities.FTP
 
+' The program keeps its state in globals (CurrentNation, the val_ dialog values), so tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs a test on a UI thread of its own (with its own My.Forms default instances) and answers the
 ''' dialogs it opens as a player would: each new window on top takes the next queued step.
@@ -12,9 +15,11 @@ Public Class Ui
     ''' <summary>The text of each message box dismissed.</summary>
     Public ReadOnly Messages As New List(Of String)
 
-    Shared Sub New()
-        ' Mono's settings provider reads the test host's own config, not this assembly's copy of
-        ' the program's App.config, so its settings are copied over by hand.
+    ''' <summary>
+    ''' Mono's settings provider reads the test host's own config, not this assembly's copy of the
+    ''' program's App.config, so its settings (the stand-in servers) are copied over by hand.
+    ''' </summary>
+    Public Shared Sub UseProgramSettings()
         Dim config = Configuration.ConfigurationManager.OpenExeConfiguration(Configuration.ConfigurationUserLevel.None)
         For Each setting As Configuration.SettingElement In CType(config.GetSection("applicationSettings/Nations.My.MySettings"), Configuration.ClientSettingsSection).Settings
             Global.Nations.My.Settings(setting.Name) = setting.Value.ValueXml.InnerText
@@ -22,6 +27,7 @@ Public Class Ui
     End Sub
 
     Public Shared Sub Run(ByVal body As Action(Of Ui))
+        UseProgramSettings()
         Dim failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
         Dim t As New Thread(Sub()
                                 Dim ui As New Ui
@@ -53,7 +59,8 @@ Public Class Ui
     Public Sub Type(ByVal text As String)
         Me.OnNextWindow(Sub(f)
                     f.Controls.OfType(Of TextBox)().Single().Text = text
-                    f.Controls.OfType(Of Button)().Single().PerformClick()
+                    ' Clicked after this step returns, so that a message box it opens gets its own step.
+                    f.BeginInvoke(New Action(AddressOf f.Controls.OfType(Of Button)().Single().PerformClick))
                 End Sub)
     End Sub
 
@@ -67,8 +74,8 @@ Public Class Ui
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         If steps.Count = 0 Then Return
-        Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible)
-        If top Is Nothing OrElse top Is handled Then Return
+        Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault()
+        If top Is Nothing OrElse Not top.Visible OrElse top Is handled Then Return
         handled = top
         steps.Dequeue()(top)
     End Sub
