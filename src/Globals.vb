@@ -216,14 +216,14 @@ Public Class Nation
     End Sub
 
     Public Sub AddRewardCitizens()
-        ' This takes a random share of the reward squared. For example, a reward of 10 and a draw
-        ' of 0.37 give 37. The Integer conversion rounds rather than truncates.
-        Dim newCitizens As Integer = r.NextDouble * System.Math.Pow(RewardForCitizens, 2)
+        ' This takes a random share of the reward squared, rounded. For example, a reward of 10
+        ' and a draw of 0.37 give 37. It is kept as a Double, which a large reward cannot overflow.
+        Dim newCitizens As Double = System.Math.Round(r.NextDouble * System.Math.Pow(RewardForCitizens, 2))
 
-        ' This caps new citizens at what Funds can pay. For example, funds of 200 at a reward of
-        ' 10 allow 20 citizens, costing 200. With a reward of 0 no citizen comes, and there is no
-        ' share to take (0/0 would be NaN).
-        If RewardForCitizens <> 0 Then newCitizens = System.Math.Min(Funds / RewardForCitizens, newCitizens)
+        ' This caps new citizens at the whole number that Funds can pay. For example, funds of 35
+        ' at a reward of 10 allow 3 citizens, costing 30. With a reward of 0 no citizen comes, and
+        ' there is no share to take (0/0 would be NaN).
+        If RewardForCitizens <> 0 Then newCitizens = System.Math.Min(System.Math.Truncate(Funds / RewardForCitizens), newCitizens)
         Population += newCitizens
         Population = System.Math.Round(Population, 0)
         Funds -= RewardForCitizens * newCitizens

@@ -88,7 +88,8 @@ Public Class WarStatus
     End Property
 
     Public Sub Update(ByVal Days As Integer)
-        Nukes = Nukes + Me.NukePlants / 100 * Days
+        ' The day's output goes into p_Nukes whole, so progress below one warhead is kept.
+        p_Nukes += Me.NukePlants / 100 * Days
     End Sub
 
     Public Sub New(ByVal xAgility As Double, _

@@ -28,6 +28,12 @@ Public Class WarStatusTests
         Assert.Equal(6, war.Nukes)
         war.Update(1)
         Assert.Equal(9, war.Nukes)
+
+        ' 50 plants make half a warhead a day, which is kept until it makes a whole one.
+        war = New WarStatus(0, 0, 0, 0, 50, 1)
+        Assert.Equal(New Object() {0, 0.5F}, {war.Nukes, war.PercentOfCurrentNuke})
+        war.Update(1)
+        Assert.Equal(New Object() {1, 0.0F}, {war.Nukes, war.PercentOfCurrentNuke})
     End Sub
 
 End Class
