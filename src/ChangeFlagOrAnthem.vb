@@ -7,6 +7,7 @@ Public Class ChangeFlagOrAnthem
                     ' The image is fetched only as a check, so a failed download leaves FlagLoc
                     ' unchanged and the window open.
                     Dim bitmapImage As Bitmap = NewNationWizard.GetOnlineImage(Me.NewVal.Text)
+                    bitmapImage.Dispose()
 
                     CurrentNation.FlagLoc = New Uri(Me.NewVal.Text)
 

@@ -365,7 +365,7 @@ Partial Class NationManager
         Series4.Legend = "Legend"
         Series4.LegendText = "War Level"
         Series4.Name = "WarLevel"
-        Series5.ChartArea = "ChartArea3"
+        Series5.ChartArea = "ChartArea4"
         Series5.ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.Area
         Series5.Color = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
         Series5.Legend = "Legend"

@@ -55,9 +55,11 @@ Public Class NationManager
         '---LOAN DEBT
         CurrentNation.PopulationHistory.Add(CurrentNation.Population)
         CurrentNation.GDPHistory.Add(CurrentNation.Funds)
-        FundsLost += CurrentNation.LoansOutTotal * 0.01
-        CurrentNation.Funds -= 0.01 * CurrentNation.LoansOutTotal
-        CurrentNation.Debt -= 0.01 * CurrentNation.LoansOutTotal
+        ' 1% of the loans is charged, but never more than is still owed.
+        Dim charge As Double = Math.Min(CurrentNation.LoansOutTotal * 0.01, Math.Max(CurrentNation.Debt, 0))
+        FundsLost += charge
+        CurrentNation.Funds -= charge
+        CurrentNation.Debt -= charge
         If CurrentNation.Funds < 0 Then
             CurrentNation.Debt -= CurrentNation.Funds
             CurrentNation.Funds = 0
@@ -116,7 +118,9 @@ Public Class NationManager
     Public Function AddCommas(ByVal Str As String)
         Str = Trim(Str)
         If Str.Length <= 3 Then Return Str
-        For i = Str.Length - 3 To 1 Step -3
+        ' Commas group the whole digits only: a sign and a decimal part are left as they are.
+        Dim wholeEnd As Integer = If(Str.Contains("."), Str.IndexOf("."), Str.Length)
+        For i = wholeEnd - 3 To If(Str.StartsWith("-"), 2, 1) Step -3
             Str = Str.Insert(i, ",")
         Next
         Return Str
@@ -126,7 +130,7 @@ Public Class NationManager
         val_5 = False
 
         Dim r As DialogResult = New ChangeFlagOrAnthem().ShowDialog
-        If val_5 Then Flag.Image = NewNationWizard.GetOnlineImage(CurrentNation.FlagLoc.AbsoluteUri)
+        If val_5 Then Flag.Image.Dispose() : Flag.Image = NewNationWizard.GetOnlineImage(CurrentNation.FlagLoc.AbsoluteUri)
     End Sub
     Private Sub ChangeAnthem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeAnthem.Click
         val_1 = "Anthem"
@@ -150,17 +154,20 @@ Public Class NationManager
 
     Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer.Tick
         ' The worker's thread has its own SignIn default instance, so the name is handed over from here.
-        BackgroundWorker.RunWorkerAsync(SignIn.NationName.Text)
+        ' A backup still running when the timer ticks again is left to finish; the next tick backs up.
+        If Not BackgroundWorker.IsBusy Then BackgroundWorker.RunWorkerAsync(SignIn.NationName.Text)
     End Sub
 
     Private Sub OfferRewardPopulation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OfferRewardPopulation.Click
+        Dim reward As Integer
         Do
             val_1 = "Offer reward"
             val_2 = "How much should new citizens be rewarded?"
             Dim r As DialogResult = New AskForVal().ShowDialog
             If val_5 = False Then Exit Do
 
-            If Integer.TryParse(val_4, CurrentNation.RewardForCitizens) Then Exit Do Else NewNationWizard.CritMsg("Invalid value. Please enter a number.")
+            ' Parsed apart from the nation, so that a bad answer and then Cancel keep the old reward.
+            If Integer.TryParse(val_4, reward) AndAlso reward >= 0 Then CurrentNation.RewardForCitizens = reward : Exit Do Else NewNationWizard.CritMsg("Invalid value. Please enter a number.")
         Loop
 
         OfferRewardDescriptor.Text = String.Format("If you offer a reward for people who move to your" & vbNewLine & _
@@ -180,12 +187,13 @@ Public Class NationManager
             Dim r As DialogResult = New AskForVal().ShowDialog
             If val_5 = False Then Exit Sub
 
-            If Not Integer.TryParse(val_4, tohire) Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
+            If Not Integer.TryParse(val_4, tohire) OrElse tohire < 0 Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
 
         Loop
-        If CurrentNation.Funds < tohire * 5000 Then NewNationWizard.CritMsg("You do not have enough money to hire this many citizens.") : Return
+        ' 5000.0 keeps the cost a Double: an Integer product overflows from 429,497 citizens.
+        If CurrentNation.Funds < tohire * 5000.0 Then NewNationWizard.CritMsg("You do not have enough money to hire this many citizens.") : Return
         CurrentNation.Population += tohire
-        CurrentNation.Funds -= tohire * 5000
+        CurrentNation.Funds -= tohire * 5000.0
         PopulationAnnounce.Text = String.Format("Your population is currently at {0}.", AddCommas(Str(CurrentNation.Population)))
         PopStat.Text = String.Format("Population: {0}.", AddCommas(Str(CurrentNation.Population)))
         FundsStat.Text = String.Format("Funds:  {0} {1}s.", AddCommas(Str(CurrentNation.Funds)), CurrentNation.CurrencyName)
@@ -200,7 +208,7 @@ Public Class NationManager
             Dim r As DialogResult = New AskForVal().ShowDialog
             If val_5 = False Then Exit Sub
 
-            If Not Integer.TryParse(val_4, toadd) Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
+            If Not Integer.TryParse(val_4, toadd) OrElse toadd < 0 Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
 
         Loop
         CurrentNation.Funds += toadd
@@ -262,9 +270,11 @@ Public Class NationManager
             Dim r As DialogResult = New AskForVal().ShowDialog
             If val_5 = False Then Exit Sub
 
-            If Not Integer.TryParse(val_4, toadd) Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
+            If Not Integer.TryParse(val_4, toadd) OrElse toadd < 0 Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
 
         Loop
+        If CurrentNation.Funds < toadd Then NewNationWizard.CritMsg("You do not have enough money to pay this much.") : Return
+        If CurrentNation.Debt < toadd Then NewNationWizard.CritMsg("You do not owe this much.") : Return
         CurrentNation.Funds -= toadd
         CurrentNation.Debt -= toadd
         Label5.Text = String.Format("Use this option to pay" & vbNewLine & _

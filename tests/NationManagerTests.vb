@@ -49,6 +49,14 @@ Public Class NationManagerTests
                            Assert.NotNull(manager.Flag.Image)
                            Assert.Equal(nation.AnthemLoc.AbsoluteUri, manager.Anthem.URL)
                        End Sub)
+
+        ' The last of a loan partly paid back: the charge takes only the 5 still owed.
+        nation = TestNation()
+        nation.Debt = 5
+        nation.LoansOutTotal = 1000
+        Manage(nation, Sub(ui, manager) Assert.EndsWith("Your nation lost 5 Zlotys today.", manager.Recent.Text))
+        Assert.Equal(New Double() {0, 0}, {nation.Debt, nation.LoansOutTotal})
+        Assert.Contains(nation.Funds, {9995.0, 1009995})
     End Sub
 
     <Fact>
@@ -63,6 +71,11 @@ Public Class NationManagerTests
         ' At most what the funds pay for: 200 at 10 each.
         Assert.InRange(nation.Population, 1, 20)
         Assert.Equal(200 - 10 * nation.Population, nation.Funds)
+
+        ' A large reward, and funds that pay for 3.5 citizens: 3 come and the funds stay above 0.
+        nation = New Nation With {.Funds = 350000, .RewardForCitizens = 100000, .r = New Random(1)}
+        nation.AddRewardCitizens()
+        Assert.Equal(New Double() {3, 50000}, {nation.Population, nation.Funds})
     End Sub
 
     <Fact>
@@ -77,7 +90,7 @@ Public Class NationManagerTests
                                  Assert.Equal(funds - 10000, CurrentNation.Funds)
                                  Assert.Equal("Population: " & manager.AddCommas(population + 2) & ".", manager.PopStat.Text)
 
-                                 ui.Type("1000")
+                                 ui.Type("500000")
                                  ui.Dismiss()
                                  manager.HirePeople.PerformClick()
                                  ui.Type("many")
@@ -99,14 +112,24 @@ Public Class NationManagerTests
                                  manager.OfferRewardPopulation.PerformClick()
                                  Assert.Equal(1500, CurrentNation.RewardForCitizens)
                                  Assert.EndsWith("The current reward for moving is 1,500 Zlotys.", manager.OfferRewardDescriptor.Text)
+
+                                 ' A bad answer, then Cancel: the reward stays.
+                                 ui.Type("lots")
+                                 ui.Dismiss()
+                                 ui.OnNextWindow(Sub(f) f.Close())
+                                 manager.OfferRewardPopulation.PerformClick()
+                                 Assert.Equal(1500, CurrentNation.RewardForCitizens)
                              End Sub)
     End Sub
 
     <Fact>
-    Public Sub LoanTakenAndPaidBackPastWhatIsOwedEndsTheCharge()
+    Public Sub LoanTakenAndPaidBackInFullEndsTheCharge()
         Manage(TestNation(), Sub(ui, manager)
                                  Dim funds As Double = CurrentNation.Funds
                                  manager.Tabs.SelectedTab = manager.MoneyTab
+                                 ui.Type("2000000")
+                                 ui.Dismiss()
+                                 manager.Button1.PerformClick()
                                  ui.Type("5000")
                                  manager.LoanButton.PerformClick()
                                  Assert.Equal(New Double() {funds + 5000, 5000, 5000}, {CurrentNation.Funds, CurrentNation.Debt, CurrentNation.LoansOutTotal})
@@ -116,10 +139,14 @@ Public Class NationManagerTests
                                  Assert.Equal(New Double() {funds + 3000, 3000, 5000}, {CurrentNation.Funds, CurrentNation.Debt, CurrentNation.LoansOutTotal})
 
                                  ui.Type("3500")
+                                 ui.Dismiss()
                                  manager.Button1.PerformClick()
-                                 Assert.Equal(New Double() {funds - 500, -500, 0}, {CurrentNation.Funds, CurrentNation.Debt, CurrentNation.LoansOutTotal})
-                                 Assert.Equal({5000.0, 3000, -500}, CurrentNation.DebtHistory.Skip(2))
-                                 Assert.EndsWith("is -500 Zlotys", manager.Label5.Text)
+                                 Assert.Equal({"You do not have enough money to pay this much.", "You do not owe this much."}, ui.Messages)
+                                 ui.Type("3000")
+                                 manager.Button1.PerformClick()
+                                 Assert.Equal(New Double() {funds, 0, 0}, {CurrentNation.Funds, CurrentNation.Debt, CurrentNation.LoansOutTotal})
+                                 Assert.Equal({5000.0, 3000, 0}, CurrentNation.DebtHistory.Skip(2))
+                                 Assert.EndsWith("is 0 Zlotys", manager.Label5.Text)
                              End Sub)
     End Sub
 

@@ -69,12 +69,12 @@ Public Class SignInTests
         Ui.Run(Sub(ui)
                    ui.OnNextWindow(Sub(f)
                                        Dim manager = DirectCast(f, NationManager)
-                                       manager.Timer.Interval = 50
-                                       Dim until As Date = Now.AddSeconds(10)
-                                       Do Until manager.BackgroundWorker.IsBusy OrElse Now > until
-                                           Application.DoEvents()
-                                       Loop
                                        manager.Timer.Stop()
+                                       ' The timer ticks twice: the second tick comes while the first backup still runs.
+                                       Dim tick = GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       tick.Invoke(manager.Timer, {EventArgs.Empty})
+                                       tick.Invoke(manager.Timer, {EventArgs.Empty})
+                                       Dim until As Date = Now.AddSeconds(10)
                                        Do While manager.BackgroundWorker.IsBusy AndAlso Now < until
                                            Application.DoEvents()
                                        Loop
