@@ -130,7 +130,12 @@ Public Class NationManager
         val_5 = False
 
         Dim r As DialogResult = New ChangeFlagOrAnthem().ShowDialog
-        If val_5 Then Flag.Image.Dispose() : Flag.Image = NewNationWizard.GetOnlineImage(CurrentNation.FlagLoc.AbsoluteUri)
+        If val_5 Then
+            ' The old flag is released only once the new one has loaded.
+            Dim oldFlag As Image = Flag.Image
+            Flag.Image = NewNationWizard.GetOnlineImage(CurrentNation.FlagLoc.AbsoluteUri)
+            oldFlag.Dispose()
+        End If
     End Sub
     Private Sub ChangeAnthem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeAnthem.Click
         val_1 = "Anthem"
