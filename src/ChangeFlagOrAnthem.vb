@@ -1,7 +1,7 @@
 Public Class ChangeFlagOrAnthem
 
     Private Sub Change_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Change.Click
-        Select Case val_1
+        Select Case DialogSubject
             Case "Flag"
                 Try
                     ' The image is fetched only as a check, so a failed download leaves FlagLoc
@@ -29,12 +29,12 @@ Public Class ChangeFlagOrAnthem
                 End Try
 
         End Select
-        val_5 = True
+        DialogDone = True
         Me.Close()
     End Sub
 
     Private Sub ChangeFlagOrAnthem_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Dim val As String = val_1
+        Dim val As String = DialogSubject
         Me.Text = String.Format(Me.Text, val)
         Me.Label1.Text = String.Format(Me.Label1.Text, val)
         ' The label auto-sizes to the formatted text, so the box is moved 5 pixels past its new

@@ -5,13 +5,13 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Imports System.Windows.Forms
 
 ''' <summary>
-''' The untyped val_ globals pass values between the dialogs: val_1 names what is asked for or
-''' changed, val_2 is the prompt, val_4 receives the typed text, and val_5 is set True when a
-''' dialog's button completes.
+''' The untyped Dialog globals pass values between the dialogs: DialogSubject names what is asked
+''' for or changed, DialogPrompt is the prompt, DialogAnswer receives the typed text, and DialogDone
+''' is set True when a dialog's button completes.
 ''' </summary>
 Module Communications
 
-    Public val_1, val_2, val_3, val_4, val_5
+    Public DialogSubject, DialogPrompt, DialogAnswer, DialogDone
     Public CurrentNation As New Nation
 
 End Module

@@ -126,11 +126,11 @@ Public Class NationManager
         Return Str
     End Function
     Private Sub ChangeFlag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeFlag.Click
-        val_1 = "Flag"
-        val_5 = False
+        DialogSubject = "Flag"
+        DialogDone = False
 
         Dim r As DialogResult = New ChangeFlagOrAnthem().ShowDialog
-        If val_5 Then
+        If DialogDone Then
             ' The old flag is released only once the new one has loaded.
             Dim oldFlag As Image = Flag.Image
             Flag.Image = NewNationWizard.GetOnlineImage(CurrentNation.FlagLoc.AbsoluteUri)
@@ -138,11 +138,11 @@ Public Class NationManager
         End If
     End Sub
     Private Sub ChangeAnthem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeAnthem.Click
-        val_1 = "Anthem"
-        val_5 = False
+        DialogSubject = "Anthem"
+        DialogDone = False
 
         Dim r As DialogResult = New ChangeFlagOrAnthem().ShowDialog
-        If val_5 Then Anthem.URL = CurrentNation.AnthemLoc.AbsoluteUri
+        If DialogDone Then Anthem.URL = CurrentNation.AnthemLoc.AbsoluteUri
     End Sub
     Private Sub BackgroundWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker.DoWork
         'Backup the Nation to the FTP server
@@ -166,13 +166,13 @@ Public Class NationManager
     Private Sub OfferRewardPopulation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OfferRewardPopulation.Click
         Dim reward As Integer
         Do
-            val_1 = "Offer reward"
-            val_2 = "How much should new citizens be rewarded?"
+            DialogSubject = "Offer reward"
+            DialogPrompt = "How much should new citizens be rewarded?"
             Dim r As DialogResult = New AskForVal().ShowDialog
-            If val_5 = False Then Exit Do
+            If DialogDone = False Then Exit Do
 
             ' Parsed apart from the nation, so that a bad answer and then Cancel keep the old reward.
-            If Integer.TryParse(val_4, reward) AndAlso reward >= 0 Then CurrentNation.RewardForCitizens = reward : Exit Do Else NewNationWizard.CritMsg("Invalid value. Please enter a number.")
+            If Integer.TryParse(DialogAnswer, reward) AndAlso reward >= 0 Then CurrentNation.RewardForCitizens = reward : Exit Do Else NewNationWizard.CritMsg("Invalid value. Please enter a number.")
         Loop
 
         OfferRewardDescriptor.Text = String.Format("If you offer a reward for people who move to your" & vbNewLine & _
@@ -187,12 +187,12 @@ Public Class NationManager
         Dim tohire As Integer
         Do
             tohire = 0
-            val_1 = "Hire citizens"
-            val_2 = String.Format("How many citizens would you like to hire?", CurrentNation.CurrencyName)
+            DialogSubject = "Hire citizens"
+            DialogPrompt = String.Format("How many citizens would you like to hire?", CurrentNation.CurrencyName)
             Dim r As DialogResult = New AskForVal().ShowDialog
-            If val_5 = False Then Exit Sub
+            If DialogDone = False Then Exit Sub
 
-            If Not Integer.TryParse(val_4, tohire) OrElse tohire < 0 Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
+            If Not Integer.TryParse(DialogAnswer, tohire) OrElse tohire < 0 Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
 
         Loop
         ' 5000.0 keeps the cost a Double: an Integer product overflows from 429,497 citizens.
@@ -208,12 +208,12 @@ Public Class NationManager
         Dim toadd As Integer
         Do
             toadd = 0
-            val_1 = "Take out a loan"
-            val_2 = String.Format("How much money would you like to loan?", CurrentNation.CurrencyName)
+            DialogSubject = "Take out a loan"
+            DialogPrompt = String.Format("How much money would you like to loan?", CurrentNation.CurrencyName)
             Dim r As DialogResult = New AskForVal().ShowDialog
-            If val_5 = False Then Exit Sub
+            If DialogDone = False Then Exit Sub
 
-            If Not Integer.TryParse(val_4, toadd) OrElse toadd < 0 Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
+            If Not Integer.TryParse(DialogAnswer, toadd) OrElse toadd < 0 Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
 
         Loop
         CurrentNation.Funds += toadd
@@ -270,12 +270,12 @@ Public Class NationManager
         Dim toadd As Integer
         Do
             toadd = 0
-            val_1 = "Repay loan"
-            val_2 = String.Format("How much money would you like to pay?", CurrentNation.CurrencyName)
+            DialogSubject = "Repay loan"
+            DialogPrompt = String.Format("How much money would you like to pay?", CurrentNation.CurrencyName)
             Dim r As DialogResult = New AskForVal().ShowDialog
-            If val_5 = False Then Exit Sub
+            If DialogDone = False Then Exit Sub
 
-            If Not Integer.TryParse(val_4, toadd) OrElse toadd < 0 Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
+            If Not Integer.TryParse(DialogAnswer, toadd) OrElse toadd < 0 Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
 
         Loop
         If CurrentNation.Funds < toadd Then NewNationWizard.CritMsg("You do not have enough money to pay this much.") : Return
