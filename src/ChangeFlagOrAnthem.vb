@@ -34,9 +34,8 @@ Public Class ChangeFlagOrAnthem
     End Sub
 
     Private Sub ChangeFlagOrAnthem_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Dim val As String = DialogSubject
-        Me.Text = String.Format(Me.Text, val)
-        Me.Label1.Text = String.Format(Me.Label1.Text, val)
+        Me.Text = String.Format(Me.Text, DialogSubject)
+        Me.Label1.Text = String.Format(Me.Label1.Text, DialogSubject)
         ' The label auto-sizes to the formatted text, so the box is moved 5 pixels past its new
         ' width.
         Me.NewVal.Location = New System.Drawing.Point(Me.Label1.Location.X + Me.Label1.Width + 5, Me.NewVal.Location.Y)

@@ -129,7 +129,7 @@ Public Class NationManager
         DialogSubject = "Flag"
         DialogDone = False
 
-        Dim r As DialogResult = New ChangeFlagOrAnthem().ShowDialog
+        Call New ChangeFlagOrAnthem().ShowDialog()
         If DialogDone Then
             ' The old flag is released only once the new one has loaded.
             Dim oldFlag As Image = Flag.Image
@@ -141,7 +141,7 @@ Public Class NationManager
         DialogSubject = "Anthem"
         DialogDone = False
 
-        Dim r As DialogResult = New ChangeFlagOrAnthem().ShowDialog
+        Call New ChangeFlagOrAnthem().ShowDialog()
         If DialogDone Then Anthem.URL = CurrentNation.AnthemLoc.AbsoluteUri
     End Sub
     Private Sub BackgroundWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker.DoWork
@@ -168,7 +168,7 @@ Public Class NationManager
         Do
             DialogSubject = "Offer reward"
             DialogPrompt = "How much should new citizens be rewarded?"
-            Dim r As DialogResult = New AskForVal().ShowDialog
+            Call New AskForVal().ShowDialog()
             If DialogDone = False Then Exit Do
 
             ' Parsed apart from the nation, so that a bad answer and then Cancel keep the old reward.
@@ -188,8 +188,8 @@ Public Class NationManager
         Do
             tohire = 0
             DialogSubject = "Hire citizens"
-            DialogPrompt = String.Format("How many citizens would you like to hire?", CurrentNation.CurrencyName)
-            Dim r As DialogResult = New AskForVal().ShowDialog
+            DialogPrompt = "How many citizens would you like to hire?"
+            Call New AskForVal().ShowDialog()
             If DialogDone = False Then Exit Sub
 
             If Not Integer.TryParse(DialogAnswer, tohire) OrElse tohire < 0 Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
@@ -209,8 +209,8 @@ Public Class NationManager
         Do
             toadd = 0
             DialogSubject = "Take out a loan"
-            DialogPrompt = String.Format("How much money would you like to loan?", CurrentNation.CurrencyName)
-            Dim r As DialogResult = New AskForVal().ShowDialog
+            DialogPrompt = "How much money would you like to loan?"
+            Call New AskForVal().ShowDialog()
             If DialogDone = False Then Exit Sub
 
             If Not Integer.TryParse(DialogAnswer, toadd) OrElse toadd < 0 Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
@@ -242,23 +242,23 @@ Public Class NationManager
             i += 1
         Next
         i = 0
-        For Each pop As Double In CurrentNation.GDPHistory
-            Chart.Series("GDP").Points.AddXY(i, pop)
+        For Each gdp As Double In CurrentNation.GDPHistory
+            Chart.Series("GDP").Points.AddXY(i, gdp)
             i += 1
         Next
         i = 0
-        For Each pop As Double In CurrentNation.DebtHistory
-            Chart.Series("Debt").Points.AddXY(i, pop)
+        For Each debt As Double In CurrentNation.DebtHistory
+            Chart.Series("Debt").Points.AddXY(i, debt)
             i += 1
         Next
         i = 0
-        For Each pop As Double In CurrentNation.WarLevelHistory
-            Chart.Series("WarLevel").Points.AddXY(i, pop)
+        For Each level As Double In CurrentNation.WarLevelHistory
+            Chart.Series("WarLevel").Points.AddXY(i, level)
             i += 1
         Next
         i = 0
-        For Each pop As Double In CurrentNation.NukeHistory
-            Chart.Series("Nukes").Points.AddXY(i, pop)
+        For Each nukes As Double In CurrentNation.NukeHistory
+            Chart.Series("Nukes").Points.AddXY(i, nukes)
             i += 1
         Next
         For i = CurrentNation.GDPHistory.Count - 1 To 0 Step -1
@@ -271,8 +271,8 @@ Public Class NationManager
         Do
             toadd = 0
             DialogSubject = "Repay loan"
-            DialogPrompt = String.Format("How much money would you like to pay?", CurrentNation.CurrencyName)
-            Dim r As DialogResult = New AskForVal().ShowDialog
+            DialogPrompt = "How much money would you like to pay?"
+            Call New AskForVal().ShowDialog()
             If DialogDone = False Then Exit Sub
 
             If Not Integer.TryParse(DialogAnswer, toadd) OrElse toadd < 0 Then NewNationWizard.CritMsg("Invalid value. Please enter a number.") Else Exit Do
