@@ -121,7 +121,7 @@ Public Class WarStatus
     Public Function GetThreat() As ThreatType
         ' Nuke progress adds 0 to 99 and DoWar adds 1. The three overloads must keep this sum and
         ' the band limits the same.
-        Dim Threat As Object = Agility + Experience + Strength + Defense + PercentOfCurrentNuke * 100 + BoolToInt(DoWar)
+        Dim Threat As Double = Agility + Experience + Strength + Defense + PercentOfCurrentNuke * 100 + BoolToInt(DoWar)
         ' Peace is checked before the score, so a nation at peace is always Neutral, however
         ' strong.
         If DoWar = False Then
@@ -142,7 +142,7 @@ Public Class WarStatus
     ''' Returns text corresponding to the threat level
     ''' </summary>
     Public Function GetThreat(ByVal useless As Boolean) As String
-        Dim Threat As Object = Agility + Experience + Strength + Defense + PercentOfCurrentNuke * 100 + BoolToInt(DoWar)
+        Dim Threat As Double = Agility + Experience + Strength + Defense + PercentOfCurrentNuke * 100 + BoolToInt(DoWar)
         If DoWar = False Then
             Return "Neutral"
         ElseIf Threat <= 500 Then
@@ -162,7 +162,7 @@ Public Class WarStatus
     ''' Returns the numeric threat value
     ''' </summary>
     Public Function GetThreat(ByVal useless As Integer) As Integer
-        Dim Threat As Object = Agility + Experience + Strength + Defense + PercentOfCurrentNuke * 100 + BoolToInt(DoWar)
+        Dim Threat As Double = Agility + Experience + Strength + Defense + PercentOfCurrentNuke * 100 + BoolToInt(DoWar)
         ' CInt rounds halves to even and throws OverflowException outside the Int32 range.
         Return CInt(Threat)
     End Function
